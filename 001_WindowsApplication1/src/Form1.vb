@@ -34,9 +34,16 @@ Partial Public Class Form1
         counter += 1
         transfer.MessageId = counter 'vi bruger id til at identificere svarbeskeder
 
-        ' Blocks the UI thread until the service answers.
+        ' Blocks the UI thread until the service answers. A failed transfer shows its error under
+        ' its number instead of ending the program.
+        Dim reply As String
+        Try
+            reply = ws.TransferMoney(transfer)
+        Catch ex As Exception
+            reply = ex.Message
+        End Try
         txtMessages.Text &= "Besked #" & counter.ToString() & vbCrLf & _
-            ws.TransferMoney(transfer) & vbCrLf & vbCrLf
+            reply & vbCrLf & vbCrLf
         Cursor = Cursors.Default
     End Sub
 
@@ -67,9 +74,16 @@ Partial Public Class Form1
             Return
         End If
         Cursor = Cursors.WaitCursor
-        ' Replies can arrive in a different order than they were sent.
+        ' Replies can arrive in a different order than they were sent. A failed transfer shows its
+        ' error under its number instead of ending the program.
+        Dim reply As String
+        Try
+            reply = ws.EndTransferMoney(ar)
+        Catch ex As Exception
+            reply = ex.Message
+        End Try
         txtMessages.Text &= "Besked #" & CType(ar.AsyncState, Integer).ToString _
-            & vbCrLf & ws.EndTransferMoney(ar) & vbCrLf & vbCrLf
+            & vbCrLf & reply & vbCrLf & vbCrLf
         Cursor = Cursors.Default
     End Sub
 End Class
