@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>
 ''' BelraVan's AccountService at http://localhost/BelraVan/AccountService.asmx, called through
-''' proxy library 003.
+''' proxy library WindowsApplication1ValnedexBelra.
 ''' </summary>
 Public Class AccountServiceTests
 

@@ -2,7 +2,8 @@ Imports WindowsApplication1.localhost
 Imports Xunit
 
 ''' <summary>
-''' Proxy library 002 against the stand-in Service1 at http://localhost/LantaToen/Service1.asmx.
+''' Proxy library WindowsApplication1localhost against the stand-in Service1 at
+''' http://localhost/LantaToen/Service1.asmx.
 ''' </summary>
 Public Class Service1Tests
 
